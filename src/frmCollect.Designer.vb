@@ -31,12 +31,12 @@ Partial Class frmCollect
     Friend WithEvents lstEntries As System.Windows.Forms.ListBox
     Friend WithEvents lstSubEntries As System.Windows.Forms.ListBox
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents OleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
-    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
-    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbInsertCommand1 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbUpdateCommand1 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbDeleteCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbDataAdapter1 As Mono.Data.Sqlite.SqliteDataAdapter
+    Friend WithEvents OleDbConnection1 As Mono.Data.Sqlite.SqliteConnection
+    Friend WithEvents OleDbSelectCommand1 As Mono.Data.Sqlite.SqliteCommand
+    Friend WithEvents OleDbInsertCommand1 As Mono.Data.Sqlite.SqliteCommand
+    Friend WithEvents OleDbUpdateCommand1 As Mono.Data.Sqlite.SqliteCommand
+    Friend WithEvents OleDbDeleteCommand1 As Mono.Data.Sqlite.SqliteCommand
     Friend WithEvents DsUtilization1 As hazplan.dsUtilization
     Friend WithEvents mnuHowToTell As System.Windows.Forms.MenuItem
     Friend WithEvents rboGeneral As System.Windows.Forms.RadioButton
@@ -156,12 +156,12 @@ Partial Class frmCollect
         Me.prdoc = New System.Drawing.Printing.PrintDocument()
         Me.ppvd = New System.Windows.Forms.PrintPreviewDialog()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter()
-        Me.OleDbDeleteCommand1 = New System.Data.OleDb.OleDbCommand()
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection()
-        Me.OleDbInsertCommand1 = New System.Data.OleDb.OleDbCommand()
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand()
-        Me.OleDbUpdateCommand1 = New System.Data.OleDb.OleDbCommand()
+        Me.OleDbDataAdapter1 = New Mono.Data.Sqlite.SqliteDataAdapter()
+        Me.OleDbDeleteCommand1 = New Mono.Data.Sqlite.SqliteCommand()
+        Me.OleDbConnection1 = New Mono.Data.Sqlite.SqliteConnection()
+        Me.OleDbInsertCommand1 = New Mono.Data.Sqlite.SqliteCommand()
+        Me.OleDbSelectCommand1 = New Mono.Data.Sqlite.SqliteCommand()
+        Me.OleDbUpdateCommand1 = New Mono.Data.Sqlite.SqliteCommand()
         Me.grpBox = New System.Windows.Forms.GroupBox()
         Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
         Me.lblAgency = New System.Windows.Forms.Label()
@@ -665,7 +665,7 @@ Partial Class frmCollect
         Me.OleDbDeleteCommand1.CommandText = "DELETE FROM utilization WHERE ([index] = ?) AND ([User] = ? OR ? IS NULL AND [Us" & _
             "er] IS NULL)"
         Me.OleDbDeleteCommand1.Connection = Me.OleDbConnection1
-        Me.OleDbDeleteCommand1.Parameters.AddRange(New System.Data.OleDb.OleDbParameter() {New System.Data.OleDb.OleDbParameter("Original_index", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "index", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_User", System.Data.OleDb.OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_User1", System.Data.OleDb.OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing)})
+        Me.OleDbDeleteCommand1.Parameters.AddRange(New Mono.Data.Sqlite.SqliteParameter() {New Mono.Data.Sqlite.SqliteParameter("Original_index", System.Data.DbType.Int32, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "index", System.Data.DataRowVersion.Original, Nothing), New Mono.Data.Sqlite.SqliteParameter("Original_User", System.Data.DbType.String, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing), New Mono.Data.Sqlite.SqliteParameter("Original_User1", System.Data.DbType.String, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing)})
         '
         'OleDbConnection1
         '
@@ -675,7 +675,7 @@ Partial Class frmCollect
         '
         Me.OleDbInsertCommand1.CommandText = "INSERT INTO utilization([User]) VALUES (?)"
         Me.OleDbInsertCommand1.Connection = Me.OleDbConnection1
-        Me.OleDbInsertCommand1.Parameters.AddRange(New System.Data.OleDb.OleDbParameter() {New System.Data.OleDb.OleDbParameter("User", System.Data.OleDb.OleDbType.VarWChar, 50, "User")})
+        Me.OleDbInsertCommand1.Parameters.AddRange(New Mono.Data.Sqlite.SqliteParameter() {New Mono.Data.Sqlite.SqliteParameter("User", System.Data.DbType.String, 50, "User")})
         '
         'OleDbSelectCommand1
         '
@@ -687,7 +687,7 @@ Partial Class frmCollect
         Me.OleDbUpdateCommand1.CommandText = "UPDATE utilization SET [User] = ? WHERE ([index] = ?) AND ([User] = ? OR ? IS NU" & _
             "LL AND [User] IS NULL)"
         Me.OleDbUpdateCommand1.Connection = Me.OleDbConnection1
-        Me.OleDbUpdateCommand1.Parameters.AddRange(New System.Data.OleDb.OleDbParameter() {New System.Data.OleDb.OleDbParameter("User", System.Data.OleDb.OleDbType.VarWChar, 50, "User"), New System.Data.OleDb.OleDbParameter("Original_index", System.Data.OleDb.OleDbType.[Integer], 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "index", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_User", System.Data.OleDb.OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing), New System.Data.OleDb.OleDbParameter("Original_User1", System.Data.OleDb.OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing)})
+        Me.OleDbUpdateCommand1.Parameters.AddRange(New Mono.Data.Sqlite.SqliteParameter() {New Mono.Data.Sqlite.SqliteParameter("User", System.Data.DbType.String, 50, "User"), New Mono.Data.Sqlite.SqliteParameter("Original_index", System.Data.DbType.Int32, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "index", System.Data.DataRowVersion.Original, Nothing), New Mono.Data.Sqlite.SqliteParameter("Original_User", System.Data.DbType.String, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing), New Mono.Data.Sqlite.SqliteParameter("Original_User1", System.Data.DbType.String, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "User", System.Data.DataRowVersion.Original, Nothing)})
         '
         'grpBox
         '

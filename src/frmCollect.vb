@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports Mono.Data.Sqlite
 
 Public Class frmCollect
     Private Const sizeOfTables As Integer = 45
@@ -1557,11 +1557,11 @@ Public Class frmCollect
         Dim strFullPath As String = Windows.Forms.Application.StartupPath & "\HazPlan.mdb"
         Dim strCmdText As String
         Dim strCnString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strFullPath
-        Dim cnHazChem As New System.Data.OleDb.OleDbConnection(strCnString)
+        Dim cnHazChem As New SqliteConnection(strCnString)
         cnHazChem.Open()
         strCmdText = "SELECT HazplanID FROM HazPlan"
-        Dim cmdSelect As New OleDb.OleDbCommand(strCmdText, cnHazChem)
-        Dim drIDs As OleDbDataReader
+        Dim cmdSelect As New SqliteCommand(strCmdText, cnHazChem)
+        Dim drIDs As SqliteDataReader
         drIDs = cmdSelect.ExecuteReader()
         While drIDs.Read()
             g_intDBID(indexCounter) = CType(drIDs("HazplanID"), Integer)
