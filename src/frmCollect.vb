@@ -289,7 +289,7 @@ Public Class frmCollect
             Else
                 ' Plain Save does nothing until a file has been opened or saved under a name.
                 If Not g_strOpenFileName = "" Then
-                    Dim intPos As Integer = g_strOpenFileName.LastIndexOf("\")
+                    Dim intPos As Integer = g_strOpenFileName.LastIndexOf(IO.Path.DirectorySeparatorChar)
                     Dim strTitle As String = g_strOpenFileName.Substring(intPos, g_strOpenFileName.Length - intPos)
                     strWriter = New System.IO.StreamWriter(g_strOpenFileName)
                     FileTitle(strTitle, g_strOpenFileName)
@@ -411,8 +411,8 @@ Public Class frmCollect
                         Exit Sub
                     End If
                 End If
-                Dim intPos As Integer = strFileName.LastIndexOf("\")
-                ' The title keeps its leading backslash; FileTitle's LastIndexOf then finds it at
+                Dim intPos As Integer = strFileName.LastIndexOf(IO.Path.DirectorySeparatorChar)
+                ' The title keeps its leading separator; FileTitle's LastIndexOf then finds it at
                 ' 0. "C:\plans\site.dta" gives "\site.dta".
                 Dim strTitle As String = strFileName.Substring(intPos, strFileName.Length - intPos)
                 FileTitle(strTitle, strFileName)
@@ -506,7 +506,7 @@ Public Class frmCollect
     End Sub
 
     Friend Sub FileTitle(ByVal strName As String, ByVal strNameFullPath As String)
-        Dim intPos As Integer = strName.LastIndexOf("\")
+        Dim intPos As Integer = strName.LastIndexOf(IO.Path.DirectorySeparatorChar)
 
         Dim strTitle As String = strName.Substring(intPos, strName.Length - intPos)
 

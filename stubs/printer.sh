@@ -1,0 +1,14 @@
+#!/usr/bin/env bash
+# Printer stand-in: CUPS with the cups-pdf virtual printer (Debian's cups, printer-driver-cups-pdf).
+# Starts cupsd when it is not running and makes a queue on cups-pdf:/ the default printer; what
+# the program prints lands as a PDF in ~/PDF.
+set -e
+if ! pgrep -x cupsd >/dev/null; then
+  mkdir -p /run/cups
+  cupsd
+fi
+for i in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.1; done
+if ! lpstat -v PDF >/dev/null 2>&1; then
+  lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
+fi
+lpadmin -d PDF
