@@ -154,6 +154,10 @@ Public Class frmCollect
             oFileStream = New IO.StreamReader(Windows.Forms.Application.StartupPath & "\" & strInFile)
 
             inLineCounter = 0
+            ' A new plan starts from empty fields: no label is listed twice and no answer on screen
+            ' is carried into it.
+            Me.txtElement.Text = ""
+            Me.lstEntries.Items.Clear()
             ' Peek returns the next character's code without consuming it: -1 at end of file, 35
             ' for '#'. Each prompt takes three lines: location~prompt, help text, and the label
             ' shown in lstEntries.
