@@ -1396,7 +1396,6 @@ Public Class frmCollect
         Dim strLine As String = ""
 
         Try
-            strLine = strReader.ReadLine
             While Not strLine Is Nothing
                 strLine = strReader.ReadLine
                 If strLine = "@End of chemicals" Then
