@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Xunit
 
 Public Class EditorTests
@@ -12,14 +13,139 @@ Public Class EditorTests
                         Assert.Equal("Enter the name of the mine operator.", editor.lblPrompt.Text)
                         editor.btnBack.PerformClick()
                         Assert.Equal("Big Rock Quarry", editor.txtElement.Text)
-                        editor.btnLast.PerformClick()
+                        Ui.Press(editor.txtElement, Keys.End Or Keys.Alt)
                         Assert.True(editor.rboOther.Checked)
                         Ui.Reply("No")
                         editor.btnNext.PerformClick()
                         Assert.Equal("This is the end of the entry section.  Do you want to continue to the chemicals page?", Ui.Messages.Last())
+                        editor.mnuNextCat.PerformClick()
+                        Assert.True(editor.rboGeneral.Checked)
                         editor.rboLabeling.Checked = True
                         Assert.Equal("Who checks that every container of a hazardous chemical arrives labeled?", editor.lblPrompt.Text)
+                        editor.btnBack.PerformClick()
+                        Assert.Equal("What is done when an MSDS is missing or out of date?", editor.lblPrompt.Text)
+                        editor.btnFirst.PerformClick()
+                        Assert.Equal("Big Rock Quarry", editor.txtElement.Text)
                         Ui.Reply("No")
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsWritesThePlanAndSaveRewritesIt()
+        Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
+        Ui.Run(
+            Sub()
+                Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        editor.txtElement.Text = "Big Rock Quarry"
+                        Ui.Choose(editor.SaveFileDialog1, plan)
+                        editor.mnuSaveAs.PerformClick()
+                        Assert.Equal("NORBETOR HazComWriter -- /plan.dta", editor.Text)
+                        editor.txtElement.Text = "Little Rock Quarry"
+                        editor.mnuSave.PerformClick()
+                    End Sub)
+            End Sub)
+        Dim lines As String() = File.ReadAllLines(plan)
+        Assert.Equal({"MSHA", "Little Rock Quarry"}, lines.Take(2))
+        Assert.Equal({"#end of text", "Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
+                      "Acetone" & vbTab & "67-64-1" & vbTab & "Acme" & vbTab & "Shop" & vbTab & "5 gal" & vbTab & "week"}, lines.Skip(22))
+    End Sub
+
+    <Fact>
+    Public Sub OpenRestoresTheAnswersAndAddsThePlansChemicals()
+        Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
+        File.WriteAllLines(plan, {"MSHA", "Big Rock Quarry", "Big Rock Aggregates", "#end of text", "Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
+                                  "Acetone" & vbTab & "67-64-1" & vbTab & "Acme" & vbTab & "Shop" & vbTab & "5 gal" & vbTab & "week",
+                                  "Diesel fuel" & vbTab & "68476-34-6" & vbTab & "Fuel Co" & vbTab & "Tank" & vbTab & "500 gal" & vbTab & "month"})
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Ui.Choose(editor.OpenFileDialog1, plan)
+                        Ui.Reply("OK")
+                        editor.mnuGetExisting.PerformClick()
+                        Assert.Equal("Big Rock Quarry", editor.txtElement.Text)
+                        editor.btnNext.PerformClick()
+                        Assert.Equal("Big Rock Aggregates", editor.txtElement.Text)
+                        Assert.Equal("NORBETOR HazComWriter -- /plan.dta", editor.Text)
+                        Ui.Reply("No")
+                    End Sub)
+                Assert.Equal("2 chemicals added to current list.", Ui.Messages.First())
+            End Sub)
+        Assert.Equal({"Acetone|67-64-1|Acme|Shop|5 gal|week", "Diesel fuel|68476-34-6|Fuel Co|Tank|500 gal|month"}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub OpenRefusesAPlanWrittenForTheOtherAgency()
+        Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
+        File.WriteAllLines(plan, {"OSHA", "Acme Manufacturing Company", "#end of text"})
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Ui.Choose(editor.OpenFileDialog1, plan)
+                        Ui.Reply("OK")
+                        editor.mnuGetExisting.PerformClick()
+                        Assert.Equal("", editor.txtElement.Text)
+                    End Sub)
+                Assert.StartsWith("This file was created for OSHA but you have elected to create a report for MSHA.", Ui.Messages.Single())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RevertToSavedRestoresTheSavedAnswers()
+        Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        editor.txtElement.Text = "Big Rock Quarry"
+                        Ui.Choose(editor.SaveFileDialog1, plan)
+                        editor.mnuSaveAs.PerformClick()
+                        editor.txtElement.Text = "Little Rock Quarry"
+                        Ui.Reply("Yes")
+                        editor.mnuRevert.PerformClick()
+                        Assert.Equal("Big Rock Quarry", editor.txtElement.Text)
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewReportAsksToSaveAndStartsTheOtherAgencysPlan()
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        editor.btnNext.PerformClick()
+                        editor.txtElement.Text = "Big Rock Aggregates"
+                        Ui.Reply("No")
+                        editor.mnuOSHAReport.PerformClick()
+                        Assert.Equal("Do you want to save changes?", Ui.Messages.Last())
+                        Assert.Equal("OSHA Report", editor.lblAgency.Text)
+                        Assert.Equal("Enter the name of the company.", editor.lblPrompt.Text)
+                        Assert.Equal("NORBETOR HazComWriter -- New File", editor.Text)
+                        editor.btnNext.PerformClick()
+                        Assert.Equal("", editor.txtElement.Text)
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewReportKeepsOneLabelForEachPrompt()
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        editor.ToolStripSplitButton1.PerformButtonClick()
+                        Assert.Equal(21, editor.lstEntries.Items.Count)
+                        editor.btnLast.PerformClick()
+                        Ui.Reply("No")
+                        editor.btnNext.PerformClick()
+                        Assert.Equal("Hazard determination", editor.lstEntries.SelectedItem)
                     End Sub)
             End Sub)
     End Sub
