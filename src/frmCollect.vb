@@ -838,6 +838,7 @@ Public Class frmCollect
         Dim oStream As IO.StreamWriter
         Dim str As String = ""
         Try
+            g_strTemp = g_strChemicals
             ' Resets getOneLine before the dialog; str is then reused for the file name and
             ' overwritten by the first line.
             getOneLine(True, str)
