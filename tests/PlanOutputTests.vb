@@ -1,0 +1,86 @@
+Imports System.IO
+Imports Xunit
+
+Public Class PlanOutputTests
+    Private Shared Sub Answer(ByVal editor As hazplan.frmCollect)
+        editor.txtElement.Text = "Big Rock Quarry"
+        editor.btnNext.PerformClick()
+        editor.txtElement.Text = "Big Rock Aggregates"
+    End Sub
+
+    <Fact>
+    Public Sub PrintToFileWritesThePlanWithTheAnswersTheDateAndTheChemicals()
+        Dim report As String = Path.Combine(Ui.NewFolder(), "plan.rpt")
+        Ui.Run(
+            Sub()
+                Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Answer(editor)
+                        Ui.Choose(editor.SaveFileDialog1, report)
+                        editor.mnuWriteReport.PerformClick()
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+        Dim lines As String() = File.ReadAllLines(report)
+        Assert.Equal({"HAZARD COMMUNICATION PROGRAM", "Big Rock Quarry", "Mine operator: Big Rock Aggregates", "MSHA mine ID: ", "Address: ", "Date: " & Now.Date}, lines.Take(6))
+        Assert.All(lines, Sub(line) Assert.True(line.Length <= 80, line))
+        Assert.Equal({"The hazardous chemicals known to be at this mine are listed below.", "       ---------------------------------    ",
+                      "CAS number = 67-64-1", "Chemical name = Acetone", "Manufacturer = Acme", "Location = Shop", "5 gal  Per  week",
+                      "   --------------", "   --------------"}, lines.Skip(lines.Length - 9))
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewLaysThePlanOutOnPages()
+        Ui.Run(
+            Sub()
+                Dim pages As New List(Of Boolean)
+                Program.InEditor("OSHA",
+                    Sub(editor)
+                        Answer(editor)
+                        AddHandler editor.prdoc.PrintPage, Sub(sender, e) pages.Add(e.HasMorePages)
+                        Ui.OnShown(Of PrintPreviewDialog)(Sub(preview) preview.Close())
+                        editor.mnuPreview.PerformClick()
+                        Ui.Reply("No")
+                    End Sub)
+                Assert.True(pages.Count >= 1)
+                Assert.Equal(pages.Count - 1, pages.Where(Function(more) more).Count())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintSendsThePlanToThePrinter()
+        Dim pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before As DateTime = DateTime.Now.AddSeconds(-1)
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Answer(editor)
+                        Ui.Confirm(editor.PrintDialog2)
+                        editor.mnuPrint.PerformClick()
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+        Assert.Contains("Mine operator: Big Rock Aggregates", Printer.NextPdfText(pdfFolder, before))
+    End Sub
+End Class
+
+Friend Module Printer
+    ''' <summary>The text of the first PDF that the printer stand-in writes after the time given.</summary>
+    Friend Function NextPdfText(ByVal folder As String, ByVal after As DateTime) As String
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(60)
+        Do
+            Dim printed As FileInfo = If(Directory.Exists(folder), New DirectoryInfo(folder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime > after).OrderBy(Function(f) f.LastWriteTime).FirstOrDefault(), Nothing)
+            If printed IsNot Nothing Then
+                Threading.Thread.Sleep(1000)
+                Dim pdfToText As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & printed.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text As String = pdfToText.StandardOutput.ReadToEnd()
+                pdfToText.WaitForExit()
+                Return text
+            End If
+            Assert.True(DateTime.Now < deadline, "No PDF was printed to " & folder)
+            Threading.Thread.Sleep(500)
+        Loop
+    End Function
+End Module
