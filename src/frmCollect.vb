@@ -891,7 +891,8 @@ Public Class frmCollect
     Private Sub mnuQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuQuit.Click
         SaveCommon()
 
-        frmIntro.Close()
+        ' Closing this window ends the program through frmCollect_Closing.
+        Me.Close()
     End Sub
 
     Private Sub lstEntries_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstEntries.SelectedIndexChanged

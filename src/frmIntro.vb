@@ -28,6 +28,9 @@ Public Class frmIntro
             ' meanwhile.
             formCollect.ShowDialog()
             My.Forms.frmCollect.txtElement.Focus()
+            ' Closing the plan editor ends the program. Mono ignores the Close the editor calls on
+            ' this form while the editor is still modal, so the form closes here as well.
+            Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
