@@ -1,0 +1,57 @@
+Imports System.IO
+Imports Xunit
+
+Public Class EditorWindowTests
+    <Fact>
+    Public Sub ChemicalListButtonOpensTheChemicalList()
+        Ui.Run(
+            Sub()
+                Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Program.InChemicalList(editor,
+                            Sub(list)
+                                Assert.Equal("Acetone", list.HazPlanDataGridView.Rows(0).Cells(1).Value)
+                            End Sub)
+                    End Sub)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksToSaveEndsTheProgramAndRemovesTheSnapshot()
+        Ui.Run(
+            Sub()
+                Ui.OnShown(Of hazplan.frmIntro)(
+                    Sub(intro)
+                        Ui.OnShown(Of hazplan.frmCollect)(
+                            Sub(editor)
+                                Assert.True(File.Exists(Path.Combine(Ui.Folder, "HazPlan_Copy.mdb")))
+                                editor.txtElement.Text = "Big Rock Quarry"
+                                Ui.Reply("No")
+                                editor.mnuQuit.PerformClick()
+                            End Sub)
+                        intro.btnMSHA.PerformClick()
+                    End Sub)
+                hazplan.MainModule.Main()
+                Assert.Equal({"Do you want to save changes?"}, Ui.Messages)
+            End Sub)
+        Assert.False(File.Exists(Path.Combine(Ui.Folder, "HazPlan_Copy.mdb")))
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheVersionAndTheDisclaimer()
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Ui.OnShown(Of hazplan.frmAbout)(
+                            Sub(about)
+                                Assert.Equal("Version 3.1.2", about.Label2.Text)
+                                Assert.StartsWith("Disclaimer of Liability", about.rtbBox1.Text)
+                                about.btnOK.PerformClick()
+                            End Sub)
+                        editor.mnuAbout.PerformClick()
+                    End Sub)
+            End Sub)
+    End Sub
+End Class
