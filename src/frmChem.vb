@@ -1021,7 +1021,7 @@ Public Class frmChem
                     ' Removing from the last index down keeps the remaining indexes valid. These
                     ' removals reach the database only when the caller runs Update.
                     For intCount As Integer = HazPlanDataGridView.Rows.Count - 1 To 0 Step -1
-                        HazPlanDataGridView.Rows.RemoveAt(intCount)
+                        CType(HazPlanDataGridView.Rows(intCount).DataBoundItem, System.Data.DataRowView).Delete()
                     Next
                 End If
             End If
