@@ -588,6 +588,8 @@ Public Class frmCollect
                 chemPrintIndex = 0
                 chemColIndex = 0
                 blnChems = False
+                g_blnChemPrint1 = False
+                g_blnChemPrint2 = False
                 str = ""
 
                 ' open the boilerplate file
