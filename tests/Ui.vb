@@ -44,7 +44,7 @@ Friend Module Ui
                     timer = StartTimer()
                     body()
                 Catch ex As Exception
-                    failure = ex
+                    If failure Is Nothing Then failure = ex
                 Finally
                     If timer IsNot Nothing Then timer.Dispose()
                     For Each openForm As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -115,27 +115,32 @@ Friend Module Ui
     ''' of its own for the modal loops it opens; and it is taken off the queue first.</summary>
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         If expected.Count > 0 AndAlso expected.Peek().Key.Invoke() Then
-            Dim nested As Windows.Forms.Timer = StartTimer()
-            Try
-                expected.Dequeue().Value.Invoke()
-            Catch ex As Exception
-                ' The test has failed: end every window, so that the modal loops return.
-                failure = ex
-                expected.Clear()
-                For Each openForm As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
-                    openForm.Dispose()
-                Next
-            Finally
-                nested.Dispose()
-            End Try
+            Nested(expected.Dequeue().Value)
         ElseIf OpenMessageBox() IsNot Nothing Then
-            Click(OpenMessageBox(), Nothing)
-            unexpected.Add(Messages.Last())
+            If failure Is Nothing Then
+                Click(OpenMessageBox(), Nothing)
+                unexpected.Add(Messages.Last())
+            Else
+                Nested(Sub() Click(OpenMessageBox(), OpenMessageBox().Controls.OfType(Of Button).First().Text.Replace("&", "")))
+            End If
+        ElseIf failure IsNot Nothing AndAlso Application.OpenForms.Cast(Of Form).Any(Function(f) f.Visible) Then
+            ' The test has failed: the window in front is closed, so that the modal loops return.
+            Nested(Sub() Application.OpenForms.Cast(Of Form).Last(Function(f) f.Visible).Close())
         End If
     End Sub
 
-    ''' <summary>The form of this type when it is the window in front, that is, once its Load has
-    ''' run and the dialogs that Load opens have closed.</summary>
+    Private Sub Nested(ByVal act As Action)
+        Dim timer As Windows.Forms.Timer = StartTimer()
+        Try
+            act()
+        Catch ex As Exception
+            If failure Is Nothing Then failure = ex
+            expected.Clear()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
     Private Function Shown(Of T As Form)() As T
         Return TryCast(Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible), T)
     End Function

@@ -1,0 +1,236 @@
+Imports System.IO
+Imports Xunit
+
+Public Class ChemicalListTests
+    Private Shared ReadOnly acetone As String() = {"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"}
+    Private Shared ReadOnly diesel As String() = {"Diesel fuel", "68476-34-6", "Fuel Co", "Tank", "500 gal", "month"}
+
+    ''' <summary>Runs the steps in the chemical list, opened from the MSHA plan editor, with the
+    ''' chemicals stored first.</summary>
+    Private Shared Sub InList(ByVal steps As Action(Of hazplan.frmChem), ParamArray ByVal stored()() As String)
+        Ui.Run(
+            Sub()
+                Ui.StoreChemicals(stored)
+                Program.InEditor("MSHA", Sub(editor) Program.InChemicalList(editor, steps))
+            End Sub)
+    End Sub
+
+    ''' <summary>Types the chemical into the entry fields; typing enables Add, and Update when a row
+    ''' is selected.</summary>
+    Private Shared Sub Fill(ByVal list As hazplan.frmChem, ByVal chemical As String())
+        list.txtName.Text = chemical(0)
+        list.txtCAS.Text = chemical(1)
+        list.txtMfg.Text = chemical(2)
+        list.txtLoc.Text = chemical(3)
+        list.txtQty.Text = chemical(4)
+        list.cboUnit.Text = chemical(5)
+        Ui.Press(list.txtName, Keys.End)
+    End Sub
+
+    ''' <summary>Clicks a row of the grid, as the user selects a chemical.</summary>
+    Private Shared Sub SelectRow(ByVal list As hazplan.frmChem, ByVal row As Integer)
+        list.HazPlanDataGridView.ClearSelection()
+        list.HazPlanDataGridView.Rows(row).Selected = True
+        Ui.Raise(list.HazPlanDataGridView, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Function GridNames(ByVal list As hazplan.frmChem) As String()
+        Return list.HazPlanDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub AddStoresTheChemicalAndTheGridShowsIt()
+        InList(
+            Sub(list)
+                Fill(list, diesel)
+                list.btnAddNew.PerformClick()
+                Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
+                Assert.Equal("", list.txtName.Text)
+            End Sub, acetone)
+        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub AddRefusesAnEmptyNameAndADuplicateAndCutsFieldsOverFiftyCharacters()
+        InList(
+            Sub(list)
+                Ui.Press(list.txtName, Keys.Back)
+                Ui.Reply("OK")
+                list.btnAddNew.PerformClick()
+                Fill(list, acetone)
+                Ui.Reply("OK")
+                list.btnAddNew.PerformClick()
+                Fill(list, diesel)
+                list.txtLoc.Text = New String("x"c, 62)
+                Ui.Press(list.txtLoc, Keys.End)
+                Ui.Reply("OK")
+                list.btnAddNew.PerformClick()
+            End Sub, acetone)
+        Assert.Equal({"Please enter chemical name!", "Duplicate entries are not allowed!", "Exceeded allowed number of characters!"}, Ui.Messages)
+        Assert.Equal({String.Join("|", acetone), "Diesel fuel|68476-34-6|Fuel Co|" & New String("x"c, 50) & "|500 gal|month"}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub UpdateChangesTheSelectedChemical()
+        InList(
+            Sub(list)
+                SelectRow(list, 1)
+                Assert.Equal("Diesel fuel", list.txtName.Text)
+                list.txtLoc.Text = "Fuel island"
+                Ui.Press(list.txtLoc, Keys.End)
+                ' After the refill Mono's grid keeps its first row selected beside the updated one.
+                Ui.Reply("OK")
+                list.btnUpdate.PerformClick()
+            End Sub, acetone, diesel)
+        Assert.Equal({String.Join("|", acetone), "Diesel fuel|68476-34-6|Fuel Co|Fuel island|500 gal|month"}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub UpdateRefusesADuplicateAndRollsTheRowBack()
+        InList(
+            Sub(list)
+                SelectRow(list, 1)
+                Fill(list, acetone)
+                Ui.Reply("OK")
+                list.btnUpdate.PerformClick()
+                Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
+            End Sub, acetone, diesel)
+        Assert.Equal({"Duplicate entries are not allowed!"}, Ui.Messages)
+        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheSelectedChemicalOnceConfirmedAndClearEmptiesTheFields()
+        InList(
+            Sub(list)
+                SelectRow(list, 0)
+                Ui.Reply("Cancel")
+                list.btnDelete.PerformClick()
+                Assert.Equal(2, list.HazPlanDataGridView.Rows.Count)
+                SelectRow(list, 0)
+                Ui.Reply("OK")
+                list.btnDelete.PerformClick()
+                Assert.Equal({"Diesel fuel"}, GridNames(list))
+                SelectRow(list, 0)
+                list.btnClear.PerformClick()
+                Assert.Equal("", list.txtName.Text)
+            End Sub, acetone, diesel)
+        Assert.Equal("This chemical is going to be deleted: Acetone?", Ui.Messages.Last())
+        Assert.Equal({String.Join("|", diesel)}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub OpenImportsATabSeparatedFileAddingToTheList()
+        Dim sheet As String = Path.Combine(Ui.NewFolder(), "chemicals.csv")
+        File.WriteAllLines(sheet, {"Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
+                                   String.Join(vbTab, acetone), String.Join(vbTab, diesel)})
+        InList(
+            Sub(list)
+                Ui.Choose(list.OpenFileDialog1, sheet)
+                Ui.Reply("Yes")
+                Ui.Reply("OK")
+                Ui.Reply("OK")
+                list.mnuOpen.PerformClick()
+                Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
+            End Sub, acetone)
+        Assert.Equal({"Do you want to add to the existing chemicals list?", "Duplicates of existing chemicals were found!  Duplicates will not be added to the list.", "1 items were added."}, Ui.Messages)
+        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub OpenImportsThePlansChemicalsReplacingTheList()
+        Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
+        File.WriteAllLines(plan, {"OSHA", "Acme Manufacturing Company", "#end of text", "Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
+                                  String.Join(vbTab, diesel)})
+        InList(
+            Sub(list)
+                Ui.Choose(list.OpenFileDialog1, plan)
+                Ui.Reply("No")
+                Ui.Reply("OK")
+                list.mnuOpen.PerformClick()
+                Assert.Equal({"Diesel fuel"}, GridNames(list))
+            End Sub, acetone)
+        Assert.Equal("1 items listed.", Ui.Messages.Last())
+        Assert.Equal({String.Join("|", diesel)}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheListAsATabSeparatedFile()
+        Dim sheet As String = Path.Combine(Ui.NewFolder(), "export.csv")
+        InList(
+            Sub(list)
+                Ui.Choose(list.sfdSave, sheet)
+                list.mnuSpread.PerformClick()
+            End Sub, acetone, diesel)
+        Assert.Equal({"Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
+                      String.Join(vbTab, acetone), String.Join(vbTab, diesel)}, File.ReadAllLines(sheet))
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewAndPrintLayOutAppendixA()
+        Dim pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim previewed As Boolean = False
+        InList(
+            Sub(list)
+                Ui.OnShown(Of PrintPreviewDialog)(
+                    Sub(preview)
+                        previewed = True
+                        preview.Close()
+                    End Sub)
+                list.mnuPPreview.PerformClick()
+                Ui.Confirm(list.prtChemDialog)
+                list.mnuPrintChem.PerformClick()
+            End Sub, acetone)
+        Assert.True(previewed)
+        Dim printed As String = Printer.NextPdfText(pdfFolder, before)
+        Assert.Contains("Hazardous Chemicals List", printed)
+        Assert.Contains("Chemical name = Acetone", printed)
+    End Sub
+
+    <Fact>
+    Public Sub OkHandsTheListToThePlanAndCancelRestoresItAsTheDialogOpened()
+        Ui.Run(
+            Sub()
+                Ui.StoreChemicals(acetone)
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Program.InChemicalList(editor,
+                            Sub(list)
+                                Fill(list, diesel)
+                                list.btnAddNew.PerformClick()
+                            End Sub)
+                        Assert.Contains("Chemical name = Diesel fuel", hazplan.frmCollect.g_strChemicals)
+                        Ui.OnShown(Of hazplan.frmChem)(
+                            Sub(list)
+                                SelectRow(list, 0)
+                                Ui.Reply("OK")
+                                list.btnDelete.PerformClick()
+                                Ui.Reply("Yes")
+                                list.btnCancel.PerformClick()
+                            End Sub)
+                        editor.btnToChem.PerformClick()
+                    End Sub)
+            End Sub)
+        Assert.Equal("The chemical list will be restored to its initial state. Continue?", Ui.Messages.Last())
+        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
+    Public Sub GridKeysShowTheNextRowDeleteAndClose()
+        InList(
+            Sub(list)
+                SelectRow(list, 0)
+                Ui.Press(list.HazPlanDataGridView, Keys.Down)
+                Assert.Equal("Diesel fuel", list.txtName.Text)
+                SelectRow(list, 1)
+                Ui.Reply("OK")
+                Ui.Press(list.HazPlanDataGridView, Keys.Delete)
+                Assert.Equal({"Acetone"}, GridNames(list))
+                Ui.Reply("No")
+                Ui.Press(list.HazPlanDataGridView, Keys.Escape)
+            End Sub, acetone, diesel)
+        Assert.Equal("The chemical list will be restored to its initial state. Continue?", Ui.Messages.Last())
+        Assert.Equal({String.Join("|", acetone)}, Ui.StoredChemicals())
+    End Sub
+End Class
