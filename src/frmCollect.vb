@@ -331,6 +331,9 @@ Public Class frmCollect
                     ' Only the slots getprompts filled have a non-Nothing item, so the loop stops
                     ' after the last prompt instead of writing every slot.
                     If element.item Is Nothing Then Exit For
+                    ' Mono's TextBox ends its lines with LF alone; they are written as the CRLF that the
+                    ' encoding below turns into "||".
+                    element.item = element.item.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
                     ' clean up the text beingwritten to disk
                     ' fisrt, if text has a line ending on it,get rid of it
                     ' the problem was drawing as much text into the pre-printed 

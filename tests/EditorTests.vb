@@ -43,12 +43,12 @@ Public Class EditorTests
                         Ui.Choose(editor.SaveFileDialog1, plan)
                         editor.mnuSaveAs.PerformClick()
                         Assert.Equal("NORBETOR HazComWriter -- /plan.dta", editor.Text)
-                        editor.txtElement.Text = "Little Rock Quarry"
+                        editor.txtElement.Text = "Little Rock Quarry" & vbLf & "North pit"
                         editor.mnuSave.PerformClick()
                     End Sub)
             End Sub)
         Dim lines As String() = File.ReadAllLines(plan)
-        Assert.Equal({"MSHA", "Little Rock Quarry"}, lines.Take(2))
+        Assert.Equal({"MSHA", "Little Rock Quarry||North pit"}, lines.Take(2))
         Assert.Equal({"#end of text", "Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
                       "Acetone" & vbTab & "67-64-1" & vbTab & "Acme" & vbTab & "Shop" & vbTab & "5 gal" & vbTab & "week"}, lines.Skip(22))
     End Sub
