@@ -54,4 +54,11 @@ Public Class EditorWindowTests
                     End Sub)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub HelpFileIsACompiledHelpFileInTheProgramFolder()
+        ' Help hands this file to the shell, which Mono here cannot do; the file itself ships.
+        Dim header As Byte() = File.ReadAllBytes(Path.Combine(Ui.Folder, "HCEditor.chm")).Take(4).ToArray()
+        Assert.Equal("ITSF", Text.Encoding.ASCII.GetString(header))
+    End Sub
 End Class

@@ -18,9 +18,9 @@ Public Class IntroTests
     End Sub
 
     <Theory>
-    <InlineData("MSHA", "Enter the name of the mine.", 21)>
-    <InlineData("OSHA", "Enter the name of the company.", 20)>
-    Public Sub ProduceReportLoadsTheChemicalsAndOpensTheEditorWithTheAgencysPrompts(agency As String, firstPrompt As String, prompts As Integer)
+    <InlineData("MSHA", "Enter the name of the mine.", new Integer() {6, 4, 4, 4, 3})>
+    <InlineData("OSHA", "Enter the name of the company.", new Integer() {5, 4, 4, 4, 3})>
+    Public Sub ProduceReportLoadsTheChemicalsAndOpensTheEditorWithTheAgencysPrompts(agency As String, firstPrompt As String, categorySizes As Integer())
         Ui.Run(
             Sub()
                 Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
@@ -28,7 +28,13 @@ Public Class IntroTests
                     Sub(editor)
                         Assert.Equal(agency & " Report", editor.lblAgency.Text)
                         Assert.Equal(firstPrompt, editor.lblPrompt.Text)
-                        Assert.Equal(prompts, editor.lstEntries.Items.Count)
+                        Assert.Equal(categorySizes.Sum(), editor.lstEntries.Items.Count)
+                        Dim sizes As New List(Of Integer)
+                        For Each category As RadioButton In {editor.rboGeneral, editor.rboMSSDS, editor.rboLabeling, editor.rboTraining, editor.rboOther}
+                            category.Checked = True
+                            sizes.Add(editor.lstSubEntries.Items.Count)
+                        Next
+                        Assert.Equal(categorySizes, sizes)
                         Assert.Contains("Chemical name = Acetone", hazplan.frmCollect.g_strChemicals)
                     End Sub)
                 Assert.Equal(agency, hazplan.MainModule.Agency)
