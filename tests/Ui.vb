@@ -207,11 +207,17 @@ Friend Module Ui
         Return rows
     End Function
 
+    ''' <summary>The folder for the files the tests write; the last run's are removed first.</summary>
+    Private ReadOnly scratch As String = RemoveScratch(Path.Combine(Path.GetTempPath(), "hazplan-tests"))
+
+    Private Function RemoveScratch(ByVal folder As String) As String
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Return folder
+    End Function
+
     ''' <summary>A new empty folder for the files a test writes.</summary>
     Friend Function NewFolder() As String
-        Dim created As String = Path.Combine(Path.GetTempPath(), "hazplan-test-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(created)
-        Return created
+        Return Directory.CreateDirectory(Path.Combine(scratch, Guid.NewGuid().ToString("N"))).FullName
     End Function
 End Module
 
