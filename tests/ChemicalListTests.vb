@@ -2,9 +2,6 @@ Imports System.IO
 Imports Xunit
 
 Public Class ChemicalListTests
-    Private Shared ReadOnly acetone As String() = {"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"}
-    Private Shared ReadOnly diesel As String() = {"Diesel fuel", "68476-34-6", "Fuel Co", "Tank", "500 gal", "month"}
-
     ''' <summary>Runs the steps in the chemical list, opened from the MSHA plan editor, with the
     ''' chemicals stored first.</summary>
     Private Shared Sub InList(ByVal steps As Action(Of hazplan.frmChem), ParamArray ByVal stored()() As String)
@@ -42,12 +39,12 @@ Public Class ChemicalListTests
     Public Sub AddStoresTheChemicalAndTheGridShowsIt()
         InList(
             Sub(list)
-                Fill(list, diesel)
+                Fill(list, Sample.Diesel)
                 list.btnAddNew.PerformClick()
                 Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
                 Assert.Equal("", list.txtName.Text)
-            End Sub, acetone)
-        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+            End Sub, Sample.Acetone)
+        Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
@@ -57,17 +54,17 @@ Public Class ChemicalListTests
                 Ui.Press(list.txtName, Keys.Back)
                 Ui.Reply("OK")
                 list.btnAddNew.PerformClick()
-                Fill(list, acetone)
+                Fill(list, Sample.Acetone)
                 Ui.Reply("OK")
                 list.btnAddNew.PerformClick()
-                Fill(list, diesel)
+                Fill(list, Sample.Diesel)
                 list.txtLoc.Text = New String("x"c, 62)
                 Ui.Press(list.txtLoc, Keys.End)
                 Ui.Reply("OK")
                 list.btnAddNew.PerformClick()
-            End Sub, acetone)
+            End Sub, Sample.Acetone)
         Assert.Equal({"Please enter chemical name!", "Duplicate entries are not allowed!", "Exceeded allowed number of characters!"}, Ui.Messages)
-        Assert.Equal({String.Join("|", acetone), "Diesel fuel|68476-34-6|Fuel Co|" & New String("x"c, 50) & "|500 gal|month"}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Acetone), "Diesel fuel|68476-34-6|Fuel Co|" & New String("x"c, 50) & "|500 gal|month"}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
@@ -81,8 +78,8 @@ Public Class ChemicalListTests
                 ' After the refill Mono's grid keeps its first row selected beside the updated one.
                 Ui.Reply("OK")
                 list.btnUpdate.PerformClick()
-            End Sub, acetone, diesel)
-        Assert.Equal({String.Join("|", acetone), "Diesel fuel|68476-34-6|Fuel Co|Fuel island|500 gal|month"}, Ui.StoredChemicals())
+            End Sub, Sample.Acetone, Sample.Diesel)
+        Assert.Equal({String.Join("|", Sample.Acetone), "Diesel fuel|68476-34-6|Fuel Co|Fuel island|500 gal|month"}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
@@ -90,13 +87,13 @@ Public Class ChemicalListTests
         InList(
             Sub(list)
                 SelectRow(list, 1)
-                Fill(list, acetone)
+                Fill(list, Sample.Acetone)
                 Ui.Reply("OK")
                 list.btnUpdate.PerformClick()
                 Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
-            End Sub, acetone, diesel)
+            End Sub, Sample.Acetone, Sample.Diesel)
         Assert.Equal({"Duplicate entries are not allowed!"}, Ui.Messages)
-        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
@@ -114,16 +111,16 @@ Public Class ChemicalListTests
                 SelectRow(list, 0)
                 list.btnClear.PerformClick()
                 Assert.Equal("", list.txtName.Text)
-            End Sub, acetone, diesel)
+            End Sub, Sample.Acetone, Sample.Diesel)
         Assert.Equal("This chemical is going to be deleted: Acetone?", Ui.Messages.Last())
-        Assert.Equal({String.Join("|", diesel)}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
     Public Sub OpenImportsATabSeparatedFileAddingToTheList()
         Dim sheet As String = Path.Combine(Ui.NewFolder(), "chemicals.csv")
-        File.WriteAllLines(sheet, {"Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
-                                   String.Join(vbTab, acetone), String.Join(vbTab, diesel)})
+        File.WriteAllLines(sheet, {Sample.SheetHeader,
+                                   String.Join(vbTab, Sample.Acetone), String.Join(vbTab, Sample.Diesel)})
         InList(
             Sub(list)
                 Ui.Choose(list.OpenFileDialog1, sheet)
@@ -132,16 +129,16 @@ Public Class ChemicalListTests
                 Ui.Reply("OK")
                 list.mnuOpen.PerformClick()
                 Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
-            End Sub, acetone)
+            End Sub, Sample.Acetone)
         Assert.Equal({"Do you want to add to the existing chemicals list?", "Duplicates of existing chemicals were found!  Duplicates will not be added to the list.", "1 items were added."}, Ui.Messages)
-        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
     Public Sub OpenImportsThePlansChemicalsReplacingTheList()
         Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
-        File.WriteAllLines(plan, {"OSHA", "Acme Manufacturing Company", "#end of text", "Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
-                                  String.Join(vbTab, diesel)})
+        File.WriteAllLines(plan, {"OSHA", "Acme Manufacturing Company", "#end of text", Sample.SheetHeader,
+                                  String.Join(vbTab, Sample.Diesel)})
         InList(
             Sub(list)
                 Ui.Choose(list.OpenFileDialog1, plan)
@@ -149,9 +146,9 @@ Public Class ChemicalListTests
                 Ui.Reply("OK")
                 list.mnuOpen.PerformClick()
                 Assert.Equal({"Diesel fuel"}, GridNames(list))
-            End Sub, acetone)
+            End Sub, Sample.Acetone)
         Assert.Equal("1 items listed.", Ui.Messages.Last())
-        Assert.Equal({String.Join("|", diesel)}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
@@ -161,9 +158,9 @@ Public Class ChemicalListTests
             Sub(list)
                 Ui.Choose(list.sfdSave, sheet)
                 list.mnuSpread.PerformClick()
-            End Sub, acetone, diesel)
-        Assert.Equal({"Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
-                      String.Join(vbTab, acetone), String.Join(vbTab, diesel)}, File.ReadAllLines(sheet))
+            End Sub, Sample.Acetone, Sample.Diesel)
+        Assert.Equal({Sample.SheetHeader,
+                      String.Join(vbTab, Sample.Acetone), String.Join(vbTab, Sample.Diesel)}, File.ReadAllLines(sheet))
     End Sub
 
     <Fact>
@@ -181,7 +178,7 @@ Public Class ChemicalListTests
                 list.mnuPPreview.PerformClick()
                 Ui.Confirm(list.prtChemDialog)
                 list.mnuPrintChem.PerformClick()
-            End Sub, acetone)
+            End Sub, Sample.Acetone)
         Assert.True(previewed)
         Dim printed As String = Printer.NextPdfText(pdfFolder, before)
         Assert.Contains("Hazardous Chemicals List", printed)
@@ -192,12 +189,12 @@ Public Class ChemicalListTests
     Public Sub OkHandsTheListToThePlanAndCancelRestoresItAsTheDialogOpened()
         Ui.Run(
             Sub()
-                Ui.StoreChemicals(acetone)
+                Ui.StoreChemicals(Sample.Acetone)
                 Program.InEditor("MSHA",
                     Sub(editor)
                         Program.InChemicalList(editor,
                             Sub(list)
-                                Fill(list, diesel)
+                                Fill(list, Sample.Diesel)
                                 list.btnAddNew.PerformClick()
                             End Sub)
                         Assert.Contains("Chemical name = Diesel fuel", hazplan.frmCollect.g_strChemicals)
@@ -213,7 +210,7 @@ Public Class ChemicalListTests
                     End Sub)
             End Sub)
         Assert.Equal("The chemical list will be restored to its initial state. Continue?", Ui.Messages.Last())
-        Assert.Equal({String.Join("|", acetone), String.Join("|", diesel)}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
@@ -229,8 +226,8 @@ Public Class ChemicalListTests
                 Assert.Equal({"Acetone"}, GridNames(list))
                 Ui.Reply("No")
                 Ui.Press(list.HazPlanDataGridView, Keys.Escape)
-            End Sub, acetone, diesel)
+            End Sub, Sample.Acetone, Sample.Diesel)
         Assert.Equal("The chemical list will be restored to its initial state. Continue?", Ui.Messages.Last())
-        Assert.Equal({String.Join("|", acetone)}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Acetone)}, Ui.StoredChemicals())
     End Sub
 End Class

@@ -36,7 +36,7 @@ Public Class EditorTests
         Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
         Ui.Run(
             Sub()
-                Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
+                Ui.StoreChemicals(Sample.Acetone)
                 Program.InEditor("MSHA",
                     Sub(editor)
                         editor.txtElement.Text = "Big Rock Quarry"
@@ -49,16 +49,16 @@ Public Class EditorTests
             End Sub)
         Dim lines As String() = File.ReadAllLines(plan)
         Assert.Equal({"MSHA", "Little Rock Quarry||North pit"}, lines.Take(2))
-        Assert.Equal({"#end of text", "Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
-                      "Acetone" & vbTab & "67-64-1" & vbTab & "Acme" & vbTab & "Shop" & vbTab & "5 gal" & vbTab & "week"}, lines.Skip(22))
+        Assert.Equal({"#end of text", Sample.SheetHeader,
+                      String.Join(vbTab, Sample.Acetone)}, lines.Skip(22))
     End Sub
 
     <Fact>
     Public Sub OpenRestoresTheAnswersAndAddsThePlansChemicals()
         Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
-        File.WriteAllLines(plan, {"MSHA", "Big Rock Quarry", "Big Rock Aggregates", "#end of text", "Name" & vbTab & "CAS No." & vbTab & "Manufacturer" & vbTab & "Location" & vbTab & "Quantity" & vbTab & "Per Unit",
-                                  "Acetone" & vbTab & "67-64-1" & vbTab & "Acme" & vbTab & "Shop" & vbTab & "5 gal" & vbTab & "week",
-                                  "Diesel fuel" & vbTab & "68476-34-6" & vbTab & "Fuel Co" & vbTab & "Tank" & vbTab & "500 gal" & vbTab & "month"})
+        File.WriteAllLines(plan, {"MSHA", "Big Rock Quarry", "Big Rock Aggregates", "#end of text", Sample.SheetHeader,
+                                  String.Join(vbTab, Sample.Acetone),
+                                  String.Join(vbTab, Sample.Diesel)})
         Ui.Run(
             Sub()
                 Program.InEditor("MSHA",
@@ -74,7 +74,7 @@ Public Class EditorTests
                     End Sub)
                 Assert.Equal("2 chemicals added to current list.", Ui.Messages.First())
             End Sub)
-        Assert.Equal({"Acetone|67-64-1|Acme|Shop|5 gal|week", "Diesel fuel|68476-34-6|Fuel Co|Tank|500 gal|month"}, Ui.StoredChemicals())
+        Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>

@@ -6,7 +6,7 @@ Public Class EditorWindowTests
     Public Sub ChemicalListButtonOpensTheChemicalList()
         Ui.Run(
             Sub()
-                Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
+                Ui.StoreChemicals(Sample.Acetone)
                 Program.InEditor("MSHA",
                     Sub(editor)
                         Program.InChemicalList(editor,

@@ -23,7 +23,7 @@ Public Class IntroTests
     Public Sub ProduceReportLoadsTheChemicalsAndOpensTheEditorWithTheAgencysPrompts(agency As String, firstPrompt As String, categorySizes As Integer())
         Ui.Run(
             Sub()
-                Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
+                Ui.StoreChemicals(Sample.Acetone)
                 Program.InEditor(agency,
                     Sub(editor)
                         Assert.Equal(agency & " Report", editor.lblAgency.Text)

@@ -13,7 +13,7 @@ Public Class PlanOutputTests
         Dim report As String = Path.Combine(Ui.NewFolder(), "plan.rpt")
         Ui.Run(
             Sub()
-                Ui.StoreChemicals({"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"})
+                Ui.StoreChemicals(Sample.Acetone)
                 Program.InEditor("MSHA",
                     Sub(editor)
                         Answer(editor)

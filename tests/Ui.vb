@@ -221,6 +221,13 @@ Friend Module Ui
     End Function
 End Module
 
+''' <summary>Chemicals the tests store, import and expect, and the header line of a chemical sheet.</summary>
+Friend Module Sample
+    Friend ReadOnly Acetone As String() = {"Acetone", "67-64-1", "Acme", "Shop", "5 gal", "week"}
+    Friend ReadOnly Diesel As String() = {"Diesel fuel", "68476-34-6", "Fuel Co", "Tank", "500 gal", "month"}
+    Friend ReadOnly SheetHeader As String = String.Join(vbTab, {"Name", "CAS No.", "Manufacturer", "Location", "Quantity", "Per Unit"})
+End Module
+
 ''' <summary>Opens the program's windows as the user reaches them.</summary>
 Friend Module Program
     ''' <summary>Opens the plan editor through the intro window's button for the agency, runs the
