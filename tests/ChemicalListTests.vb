@@ -211,6 +211,8 @@ Public Class ChemicalListTests
             End Sub)
         Assert.Equal("The chemical list will be restored to its initial state. Continue?", Ui.Messages.Last())
         Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
+        ' Closing the editor removes the file that the restore set aside.
+        Assert.False(File.Exists(Path.Combine(Ui.Folder, "HazPlan.tmp")))
     End Sub
 
     <Fact>
