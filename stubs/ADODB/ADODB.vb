@@ -29,7 +29,6 @@ Namespace ADODB
     End Class
 
     Public Class Parameter
-        Friend name As String
         Friend type As DataTypeEnum
         Friend value As Object
     End Class
@@ -48,7 +47,7 @@ Namespace ADODB
         Public ReadOnly Parameters As New Parameters
 
         Public Function CreateParameter(ByVal name As String, ByVal type As DataTypeEnum, ByVal direction As ParameterDirectionEnum, ByVal size As Integer, ByVal value As Object) As Parameter
-            Return New Parameter With {.name = name, .type = type, .value = value}
+            Return New Parameter With {.type = type, .value = value}
         End Function
 
         Public Function Execute() As Integer
