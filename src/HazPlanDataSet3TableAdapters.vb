@@ -29,8 +29,8 @@ Namespace HazPlanDataSet3TableAdapters
             adapter.InsertCommand = New SqliteCommand("INSERT INTO HazPlan (HazplanID, Name, CASNo, Manufacturer, Location, Quantity, [Per Unit]) VALUES (?, ?, ?, ?, ?, ?, ?)", connection)
             adapter.UpdateCommand = New SqliteCommand("UPDATE HazPlan SET Name = ?, CASNo = ?, Manufacturer = ?, Location = ?, Quantity = ?, [Per Unit] = ? WHERE HazplanID = ?", connection)
             For Each column As String In columns
-                adapter.InsertCommand.Parameters.Add(New SqliteParameter(Nothing, column))
-                If column <> "HazplanID" Then adapter.UpdateCommand.Parameters.Add(New SqliteParameter(Nothing, column))
+                adapter.InsertCommand.Parameters.Add(New SqliteParameter With {.SourceColumn = column})
+                If column <> "HazplanID" Then adapter.UpdateCommand.Parameters.Add(New SqliteParameter With {.SourceColumn = column})
             Next
             adapter.UpdateCommand.Parameters.Add(New SqliteParameter(Nothing, DbType.Int32, 0, "HazplanID") With {.SourceVersion = DataRowVersion.Original})
             adapter.DeleteCommand = New SqliteCommand("DELETE FROM HazPlan WHERE HazplanID = ?", connection)
