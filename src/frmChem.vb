@@ -671,6 +671,7 @@ Public Class frmChem
                 ' Print returns after all pages are printed, and only then is g_blnPrintingChems
                 ' cleared.
                 frmCollect.getOneLine(True, strThis)
+                pdChem.PrintController = New System.Drawing.Printing.StandardPrintController
                 pdChem.Print()
                 frmCollect.g_blnPrintingChems = False
             End If
@@ -855,6 +856,7 @@ Public Class frmChem
                 frmCollect.g_blnPrintingChems = True
                 Dim strThis As String = ""
                 frmCollect.getOneLine(True, strThis)
+                pdChem.PrintController = New System.Drawing.Printing.StandardPrintController
                 pdChem.Print()
                 frmCollect.g_blnPrintingChems = False
             End If

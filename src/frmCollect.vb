@@ -832,6 +832,8 @@ Public Class frmCollect
                 Dim strFirstValue As String = ""
                 getOneLine(True, strFirstValue) ' initialize values in the getOneLine function
 
+                ' Mono leaves a preview's controller on the document, and the dialog's OK wraps it.
+                prdoc.PrintController = New System.Drawing.Printing.StandardPrintController
                 prdoc.Print()
             End If
         Catch ex As Exception

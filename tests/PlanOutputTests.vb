@@ -64,6 +64,42 @@ Public Class PlanOutputTests
             End Sub)
         Assert.Contains("Mine operator: Big Rock Aggregates", Printer.NextPdfText(pdfFolder, before))
     End Sub
+
+    <Fact>
+    Public Sub PrintAfterAPreviewPrintsAndAPreviewAfterAPrintDoesNot()
+        Dim pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before As DateTime = DateTime.Now.AddSeconds(-1)
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        Answer(editor)
+                        Dim pages As Integer = 0
+                        AddHandler editor.prdoc.PrintPage, Sub(sender, e) pages += 1
+                        Dim lastJob As Integer = Printer.LastJob()
+                        For Each run As Integer In {1, 2}
+                            pages = 0
+                            Ui.OnShown(Of PrintPreviewDialog)(
+                                Sub(preview)
+                                    Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
+                                    Do While pages = 0 AndAlso DateTime.Now < deadline
+                                        Application.DoEvents()
+                                    Loop
+                                    preview.Close()
+                                End Sub)
+                            editor.mnuPreview.PerformClick()
+                            Assert.True(pages > 0)
+                            Assert.Equal(lastJob, Printer.LastJob())
+                            Ui.Confirm(editor.PrintDialog2)
+                            editor.mnuPrint.PerformClick()
+                            Assert.Equal(lastJob + 1, Printer.LastJob())
+                            lastJob += 1
+                        Next
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+        Assert.Contains("Mine operator: Big Rock Aggregates", Printer.NextPdfText(pdfFolder, before))
+    End Sub
 End Class
 
 Friend Module Printer
@@ -82,5 +118,14 @@ Friend Module Printer
             Assert.True(DateTime.Now < deadline, "No PDF was printed to " & folder)
             Threading.Thread.Sleep(500)
         Loop
+    End Function
+
+    ''' <summary>The number of the last job the printer stand-in took, finished ones included; 0
+    ''' before any.</summary>
+    Friend Function LastJob() As Integer
+        Dim lpstat As Process = Process.Start(New ProcessStartInfo("lpstat", "-W all -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim jobs As String() = lpstat.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        lpstat.WaitForExit()
+        Return jobs.Select(Function(job) CInt(job.Split(" "c)(0).Split("-"c).Last())).DefaultIfEmpty(0).Max()
     End Function
 End Module
