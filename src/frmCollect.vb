@@ -670,7 +670,8 @@ Public Class frmCollect
                                 ' entries; anything else throws and is reported by the handler
                                 ' below.
                                 intNum = CType(strPrtCode, Integer)
-                                str = strLeader & startbold & entries(intNum).item & endbold & strTrailer
+                                ' Mono's TextBox ends lines with LF alone; the line break below looks for CRLF.
+                                str = strLeader & startbold & entries(intNum).item.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf) & endbold & strTrailer
                             End If
                         End If
                         ' Each pass replaces one token; the loop repeats until no "<" remains in

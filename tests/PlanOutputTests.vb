@@ -100,6 +100,26 @@ Public Class PlanOutputTests
             End Sub)
         Assert.Contains("Mine operator: Big Rock Aggregates", Printer.NextPdfText(pdfFolder, before))
     End Sub
+
+    <Fact>
+    Public Sub AnAnswerOfTwoLinesIsPrintedAsTwoLines()
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        editor.txtElement.Text = "Big Rock Quarry" & vbLf & "North pit"
+                        Dim line As String = ""
+                        Dim lines As New List(Of String)
+                        editor.getOneLine(True, line)
+                        For Each count As Integer In Enumerable.Range(1, 4)
+                            editor.getOneLine(False, line)
+                            lines.Add(line)
+                        Next
+                        Assert.Equal({"HAZARD COMMUNICATION PROGRAM", "Big Rock Quarry", "North pit", "Mine operator: "}, lines)
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+    End Sub
 End Class
 
 Friend Module Printer
