@@ -391,7 +391,6 @@ Public Class frmCollect
         Try
 
             strFileReader = New IO.StreamReader(strFileName)
-            g_strOpenFileName = strFileName
 
 
 
@@ -422,6 +421,7 @@ Public Class frmCollect
                 ' The title keeps its leading separator; FileTitle's LastIndexOf then finds it at
                 ' 0. "C:\plans\site.dta" gives "\site.dta".
                 Dim strTitle As String = strFileName.Substring(intPos, strFileName.Length - intPos)
+                g_strOpenFileName = strFileName
                 FileTitle(strTitle, strFileName)
                 ' Lines map to entries in saved order from slot 0. Peek sees only the first
                 ' character, so any line beginning with '#' (code 35) ends the section, not just

@@ -89,9 +89,12 @@ Public Class EditorTests
                         Ui.Reply("OK")
                         editor.mnuGetExisting.PerformClick()
                         Assert.Equal("", editor.txtElement.Text)
+                        editor.txtElement.Text = "Big Rock Quarry"
+                        editor.mnuSave.PerformClick()
                     End Sub)
                 Assert.StartsWith("This file was created for OSHA but you have elected to create a report for MSHA.", Ui.Messages.Single())
             End Sub)
+        Assert.Equal({"OSHA", "Acme Manufacturing Company", "#end of text"}, File.ReadAllLines(plan))
     End Sub
 
     <Fact>
