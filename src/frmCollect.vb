@@ -107,6 +107,9 @@ Public Class frmCollect
             rubric(2).str = lblGrp3
             rubric(3).str = lblGrp4
             rubric(4).str = lblGrp5
+            ' A new plan has no file yet: Save does nothing and Revert starts it again.
+            g_strOpenFileName = ""
+            g_blnFileOpen = False
 
             ' Assign all the array component values and set the
             ' starting array component and the data box contents

@@ -117,6 +117,28 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub ANewReportIsNotSavedOrRevertedToTheLastFile()
+        Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        editor.txtElement.Text = "Big Rock Quarry"
+                        Ui.Choose(editor.SaveFileDialog1, plan)
+                        editor.mnuSaveAs.PerformClick()
+                        editor.mnuMSHAReport.PerformClick()
+                        editor.txtElement.Text = "Little Rock Quarry"
+                        editor.mnuSave.PerformClick()
+                        Ui.Reply("Yes")
+                        editor.mnuRevert.PerformClick()
+                        Assert.Equal("", editor.txtElement.Text)
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+        Assert.Equal("Big Rock Quarry", File.ReadAllLines(plan)(1))
+    End Sub
+
+    <Fact>
     Public Sub NewReportAsksToSaveAndStartsTheOtherAgencysPlan()
         Ui.Run(
             Sub()
