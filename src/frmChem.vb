@@ -604,6 +604,7 @@ Public Class frmChem
     End Sub
 
     Private Sub mnuSpread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSpread.Click
+        TransferChemsFromGrid()
         WriteSpreadData("")
     End Sub
 
@@ -634,8 +635,8 @@ Public Class frmChem
                 End If
             End If
 
-            ' Exports colChem, which matches the grid only as of the last TransferChemsFromGrid
-            ' call. The header is written only when there is at least one entry.
+            ' Writes colChem, which the export handlers take from the grid first. The header is
+            ' written only when there is at least one entry.
             If Me.colChem.Count > 0 Then
                 swSpread.WriteLine("Name" & strSeperator & _
                 "CAS No." & strSeperator & _
@@ -1409,6 +1410,7 @@ Public Class frmChem
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+        TransferChemsFromGrid()
         WriteSpreadData("")
     End Sub
 

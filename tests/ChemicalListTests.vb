@@ -152,15 +152,19 @@ Public Class ChemicalListTests
     End Sub
 
     <Fact>
-    Public Sub ExportWritesTheListAsATabSeparatedFile()
+    Public Sub ExportWritesTheListAsTheGridShowsItAsATabSeparatedFile()
         Dim sheet As String = Path.Combine(Ui.NewFolder(), "export.csv")
         InList(
             Sub(list)
+                SelectRow(list, 0)
+                Ui.Reply("OK")
+                list.btnDelete.PerformClick()
+                Fill(list, Sample.Diesel)
+                list.btnAddNew.PerformClick()
                 Ui.Choose(list.sfdSave, sheet)
                 list.mnuSpread.PerformClick()
-            End Sub, Sample.Acetone, Sample.Diesel)
-        Assert.Equal({Sample.SheetHeader,
-                      String.Join(vbTab, Sample.Acetone), String.Join(vbTab, Sample.Diesel)}, File.ReadAllLines(sheet))
+            End Sub, Sample.Acetone)
+        Assert.Equal({Sample.SheetHeader, String.Join(vbTab, Sample.Diesel)}, File.ReadAllLines(sheet))
     End Sub
 
     <Fact>
