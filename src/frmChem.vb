@@ -565,6 +565,8 @@ Public Class frmChem
             End If
         End If
         TransferTextFromGridRow(intMoveMe)
+        ' Keeps the shown row's values, as a click does, for UpdateCommon's rollback.
+        ExchangeRowInfo(False, CType(Me.HazPlanDataGridView.Rows(intMoveMe).DataBoundItem, System.Data.DataRowView).Row)
         SetAdds(False)
     End Sub
 

@@ -97,6 +97,21 @@ Public Class ChemicalListTests
     End Sub
 
     <Fact>
+    Public Sub UpdateAfterTheDownKeyRefusesADuplicateAndRollsTheRowItShowsBack()
+        InList(
+            Sub(list)
+                SelectRow(list, 0)
+                Ui.Press(list.HazPlanDataGridView, Keys.Down)
+                Fill(list, Sample.Acetone)
+                Ui.Reply("OK")
+                list.btnUpdate.PerformClick()
+                Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
+            End Sub, Sample.Acetone, Sample.Diesel)
+        Assert.Equal({"Duplicate entries are not allowed!"}, Ui.Messages)
+        Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesTheSelectedChemicalOnceConfirmedAndClearEmptiesTheFields()
         InList(
             Sub(list)
