@@ -83,31 +83,24 @@ Public Class ChemicalListTests
     End Sub
 
     <Fact>
-    Public Sub UpdateRefusesADuplicateAndRollsTheRowBack()
+    Public Sub UpdateRefusesADuplicateAndRollsBackTheRowShownByAClickOrTheDownKey()
         InList(
             Sub(list)
-                SelectRow(list, 1)
-                Fill(list, Sample.Acetone)
-                Ui.Reply("OK")
-                list.btnUpdate.PerformClick()
-                Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
+                Dim showDiesel As Action() = {
+                    Sub() SelectRow(list, 1),
+                    Sub()
+                        SelectRow(list, 0)
+                        Ui.Press(list.HazPlanDataGridView, Keys.Down)
+                    End Sub}
+                For Each show As Action In showDiesel
+                    show()
+                    Fill(list, Sample.Acetone)
+                    Ui.Reply("OK")
+                    list.btnUpdate.PerformClick()
+                    Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
+                Next
             End Sub, Sample.Acetone, Sample.Diesel)
-        Assert.Equal({"Duplicate entries are not allowed!"}, Ui.Messages)
-        Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
-    End Sub
-
-    <Fact>
-    Public Sub UpdateAfterTheDownKeyRefusesADuplicateAndRollsTheRowItShowsBack()
-        InList(
-            Sub(list)
-                SelectRow(list, 0)
-                Ui.Press(list.HazPlanDataGridView, Keys.Down)
-                Fill(list, Sample.Acetone)
-                Ui.Reply("OK")
-                list.btnUpdate.PerformClick()
-                Assert.Equal({"Acetone", "Diesel fuel"}, GridNames(list))
-            End Sub, Sample.Acetone, Sample.Diesel)
-        Assert.Equal({"Duplicate entries are not allowed!"}, Ui.Messages)
+        Assert.Equal({"Duplicate entries are not allowed!", "Duplicate entries are not allowed!"}, Ui.Messages)
         Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
 

@@ -98,7 +98,7 @@ Public Class EditorTests
     End Sub
 
     <Fact>
-    Public Sub RevertToSavedRestoresTheSavedAnswers()
+    Public Sub RevertToSavedRestoresTheSavedAnswersAndANewReportLeavesTheFileAlone()
         Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
         Ui.Run(
             Sub()
@@ -111,21 +111,8 @@ Public Class EditorTests
                         Ui.Reply("Yes")
                         editor.mnuRevert.PerformClick()
                         Assert.Equal("Big Rock Quarry", editor.txtElement.Text)
+                        ' A new report is neither saved over the file nor reverted to it.
                         Ui.Reply("No")
-                    End Sub)
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ANewReportIsNotSavedOrRevertedToTheLastFile()
-        Dim plan As String = Path.Combine(Ui.NewFolder(), "plan.dta")
-        Ui.Run(
-            Sub()
-                Program.InEditor("MSHA",
-                    Sub(editor)
-                        editor.txtElement.Text = "Big Rock Quarry"
-                        Ui.Choose(editor.SaveFileDialog1, plan)
-                        editor.mnuSaveAs.PerformClick()
                         editor.mnuMSHAReport.PerformClick()
                         editor.txtElement.Text = "Little Rock Quarry"
                         editor.mnuSave.PerformClick()
