@@ -275,7 +275,7 @@ Partial Class frmCollect
         'mnuQuit
         '
         Me.mnuQuit.Index = 11
-        Me.mnuQuit.Shortcut = System.Windows.Forms.Shortcut.CtrlX
+        Me.mnuQuit.Shortcut = System.Windows.Forms.Shortcut.AltF4
         Me.mnuQuit.Text = "E&xit"
         '
         'mnuNaviate

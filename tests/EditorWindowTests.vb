@@ -27,6 +27,10 @@ Public Class EditorWindowTests
                             Sub(editor)
                                 Assert.True(File.Exists(Path.Combine(Ui.Folder, "HazPlan_Copy.mdb")))
                                 editor.txtElement.Text = "Big Rock Quarry"
+                                ' The cut keys are left to the answer box; they do not exit.
+                                Dim cutKeys As Object() = {New Message(), Keys.Control Or Keys.X}
+                                GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(editor.txtElement, cutKeys)
+                                Assert.True(editor.Visible)
                                 Ui.Reply("No")
                                 editor.mnuQuit.PerformClick()
                             End Sub)
