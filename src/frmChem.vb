@@ -433,7 +433,7 @@ Public Class frmChem
             ' MaxLength limits the string length the DataTable accepts for these columns.
             ' Assigning a longer value raises an exception.
             dt_this.Columns(1).MaxLength = 150
-            dt_this.Columns(1).MaxLength = 150
+            dt_this.Columns(2).MaxLength = 150
             dt_this.Columns(3).MaxLength = 150
             dt_this.Columns(4).MaxLength = 150
             dt_this.Columns(5).MaxLength = 150
@@ -626,7 +626,7 @@ Public Class frmChem
                     .Filter = "Spreadsheet files (*.csv)|*.csv|All files (*.*)|*.*"
                     .InitialDirectory = fileFolder
                 End With
-                Me.sfdSave.ShowDialog()
+                If Me.sfdSave.ShowDialog() <> DialogResult.OK Then Exit Sub
 
                 Dim strFilePath As String = Me.sfdSave.FileName
 
@@ -784,7 +784,7 @@ Public Class frmChem
         End Try
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click, mnuDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         DeleteSequence()
     End Sub
 
@@ -1056,6 +1056,8 @@ Public Class frmChem
                     Continue While
                 End If
                 Dim strParsed() As String = ParseChemLine(strLine)
+                ' A line that does not parse gives an empty name, which is not a chemical.
+                If strParsed(0) = "" Then Continue While
 
                 Dim blnDupes As Boolean = False
                 ' Duplicates are checked only when appending; when replacing, every parsed line is
@@ -1083,6 +1085,7 @@ Public Class frmChem
             End If
         Catch exUnhandled As Exception
             MessageBox.Show(exUnhandled.ToString)
+            strReader.Close()
         End Try
     End Sub
 
@@ -1208,6 +1211,8 @@ Public Class frmChem
                 sr.Dispose()
                 MessageBox.Show("No chemicals found.", "Notice!")
             End If
+            ' Closing again is harmless; a plan whose chemicals part is missing is closed here.
+            sr.Close()
             DeselectAllRows()
             txtName.Focus()
         Catch exUnauthorizedAccess As UnauthorizedAccessException

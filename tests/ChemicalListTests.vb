@@ -128,7 +128,7 @@ Public Class ChemicalListTests
     Public Sub OpenImportsATabSeparatedFileAddingToTheList()
         Dim sheet As String = Path.Combine(Ui.NewFolder(), "chemicals.csv")
         File.WriteAllLines(sheet, {Sample.SheetHeader,
-                                   String.Join(vbTab, Sample.Acetone), String.Join(vbTab, Sample.Diesel)})
+                                   String.Join(vbTab, Sample.Acetone), "Totals for the year", String.Join(vbTab, Sample.Diesel)})
         InList(
             Sub(list)
                 Ui.Choose(list.OpenFileDialog1, sheet)
@@ -170,6 +170,11 @@ Public Class ChemicalListTests
                 Fill(list, Sample.Diesel)
                 list.btnAddNew.PerformClick()
                 Ui.Choose(list.sfdSave, sheet)
+                list.mnuSpread.PerformClick()
+                ' A second export that is cancelled leaves the file as it was.
+                Fill(list, Sample.Acetone)
+                list.btnAddNew.PerformClick()
+                Ui.Choose(list.sfdSave, Nothing)
                 list.mnuSpread.PerformClick()
             End Sub, Sample.Acetone)
         Assert.Equal({Sample.SheetHeader, String.Join(vbTab, Sample.Diesel)}, File.ReadAllLines(sheet))

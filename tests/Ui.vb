@@ -72,10 +72,15 @@ Friend Module Ui
         Expect(Function() OpenMessageBox() IsNot Nothing, Sub() Click(OpenMessageBox(), button))
     End Sub
 
-    ''' <summary>The next time the file dialog shows, this path is typed and Open or Save clicked.</summary>
+    ''' <summary>The next time the file dialog shows, this path is typed and Open or Save clicked;
+    ''' with no path, Cancel is clicked.</summary>
     Friend Sub Choose(ByVal dialog As FileDialog, ByVal fileName As String)
         Expect(Function() DialogShown(dialog),
                Sub()
+                   If fileName Is Nothing Then
+                       Field(Of Button)(dialog, "cancelButton").PerformClick()
+                       Return
+                   End If
                    Field(Of ComboBox)(dialog, "fileNameComboBox").Text = fileName
                    Field(Of Button)(dialog, "openSaveButton").PerformClick()
                End Sub)
