@@ -475,7 +475,7 @@ Public Class frmChem
         Dim sbThis As New System.Text.StringBuilder
         Dim strEndl As String = "||"
         If colChem.Count <= 0 Then
-            sbThis.Append("No chemicals to list")
+            sbThis.Append("No chemicals to list").Append(strEndl)
         Else
             For Each ciThis As ChemInfo In colChem
                 If ciThis.intID > 0 Then
@@ -1448,8 +1448,7 @@ Public Class frmChem
         Try
             intNumLines = ev.MarginBounds.Height / fontThis.GetHeight(ev.Graphics)
 
-            frmCollect.getOneLine(False, strText)
-            Dim blnWork As Boolean = True
+            Dim blnWork As Boolean = frmCollect.getOneLine(False, strText)
             While intCount < intNumLines And blnWork
 
                 intTopHeight = intVMargin + (intCount * fontThis.GetHeight(ev.Graphics))
@@ -1461,6 +1460,8 @@ Public Class frmChem
                     blnWork = frmCollect.getOneLine(False, strText)
                 End If
             End While
+            ' The final line comes with False and is drawn here.
+            If Not blnWork Then ev.Graphics.DrawString(strText, fontThis, Brushes.Black, intHMargin, intVMargin + (intCount * fontThis.GetHeight(ev.Graphics)), New StringFormat)
 
             ' More pages are requested only when the last line fetched was non-empty and
             ' getOneLine reported more text.
@@ -1474,6 +1475,7 @@ Public Class frmChem
         Catch exUnhandled As Exception
             MessageBox.Show(exUnhandled.ToString)
         End Try
+        fontThis.Dispose()
     End Sub
 
 #End Region

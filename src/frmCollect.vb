@@ -598,7 +598,8 @@ Public Class frmCollect
                 g_blnChemPrint2 = False
                 str = ""
 
-                ' open the boilerplate file
+                ' open the boilerplate file; a run that stopped early left the last one open
+                If textFileReader IsNot Nothing Then textFileReader.Close()
                 Dim startupPath As String = System.Windows.Forms.Application.StartupPath
                 startupPath = startupPath & "\"
                 startupPath = startupPath & MainModule.boilerplateFile
@@ -676,9 +677,12 @@ Public Class frmCollect
                                 ' Mono's TextBox ends lines with LF alone; the line break below looks for CRLF.
                                 str = strLeader & startbold & entries(intNum).item.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf) & endbold & strTrailer
                             End If
+                        Else
+                            ' With a "<" but no ">", as an answer may hold, the rest is plain text.
+                            Exit While
                         End If
                         ' Each pass replaces one token; the loop repeats until no "<" remains in
-                        ' the line.
+                        ' the line or no ">" does.
                         If str.IndexOf("<") < 0 Then
                             Exit While
                         End If
@@ -716,9 +720,9 @@ Public Class frmCollect
 
                 If blnChems Then
                     Dim tempStr As String = ""
-                    ' With no chemicals theLine is left as it was and False ends the run.
+                    ' With no chemicals the line says so and False ends the run.
                     If g_strTemp = vbNullString Then
-                        tempStr = "No chemicals were listed."
+                        theLine = "No chemicals were listed."
                         getOneLine = False
                         ' return false so this will be the last line printed
                         Exit Function
@@ -763,7 +767,7 @@ Public Class frmCollect
                     Exit Function
                 End If
                 If g_strTemp = vbNullString Then
-                    tempstr = "No chemicals were listed."
+                    theLine = "No chemicals were listed."
                     getOneLine = False
                     ' return false so this will be the last line printed
                     Exit Function
@@ -802,6 +806,8 @@ Public Class frmCollect
             oFileStream.WriteLine(strError & " " & Now)
             oFileStream.Close()
             MessageBox.Show(strError)
+            ' The line that failed would fail again on the next call, so the run ends here.
+            getOneLine = False
         End Try
     End Function
 
@@ -1190,9 +1196,8 @@ Public Class frmCollect
             ' Lines per page = margin height / line height; a 900-unit margin with an 18-unit line
             ' gives 50 lines.
             intMaxLinesPerPage = ev.MarginBounds.Height / font.GetHeight(ev.Graphics)
-            getOneLine(False, str)
+            Dim blnReturned As Boolean = getOneLine(False, str)
 
-            Dim blnReturned As Boolean = True
             While intCount < intMaxLinesPerPage And blnReturned
                 yPos = tPos + intCount * font.GetHeight(ev.Graphics)
                 ev.Graphics.DrawString(str, font, Brushes.Black, xPos, yPos, New StringFormat)
@@ -1203,6 +1208,9 @@ Public Class frmCollect
                     blnReturned = getOneLine(False, str)
                 End If
             End While
+            ' getOneLine returns False together with the final line, which ends the loop before it
+            ' is drawn; a line is fetched only while the page has room, so it is drawn here.
+            If Not blnReturned Then ev.Graphics.DrawString(str, font, Brushes.Black, xPos, tPos + intCount * font.GetHeight(ev.Graphics), New StringFormat)
             ' A further page is requested only when the last fetched line is non-empty and
             ' getOneLine reported more to come.
             If Not str = Nothing And Not str = "" Then
@@ -1213,6 +1221,7 @@ Public Class frmCollect
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
+        font.Dispose()
     End Sub
 
     Private Sub SetRadioArrowRL(ByVal strDirection As String)

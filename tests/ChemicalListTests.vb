@@ -200,6 +200,8 @@ Public Class ChemicalListTests
         Dim printed As String = Printer.NextPdfText(pdfFolder, before)
         Assert.Contains("Hazardous Chemicals List", printed)
         Assert.Contains("Chemical name = Acetone", printed)
+        ' The list ends with two dividers; the last is the line that ends the list.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(printed, "--------------").Count)
     End Sub
 
     <Fact>

@@ -31,6 +31,27 @@ Public Class PlanOutputTests
     End Sub
 
     <Fact>
+    Public Sub AnAnswerWithALessThanSignIsWrittenAndOneThatReadsAsATokenIsReportedOnce()
+        Dim report As String = Path.Combine(Ui.NewFolder(), "plan.rpt")
+        Ui.Run(
+            Sub()
+                Program.InEditor("MSHA",
+                    Sub(editor)
+                        editor.txtElement.Text = "Big Rock Quarry, pH < 7"
+                        editor.btnNext.PerformClick()
+                        editor.txtElement.Text = "Big Rock <Aggregates>"
+                        Ui.Choose(editor.SaveFileDialog1, report)
+                        Ui.Reply("OK")
+                        editor.mnuWriteReport.PerformClick()
+                        File.Delete(Path.Combine(Ui.Folder, "errlog.txt"))
+                        Ui.Reply("No")
+                    End Sub)
+            End Sub)
+        Assert.Equal({"HAZARD COMMUNICATION PROGRAM", "Big Rock Quarry, pH < 7"}, File.ReadAllLines(report).Take(2))
+        Assert.Equal(1, Ui.Messages.Where(Function(message) message.StartsWith("ERROR! error found in getOneLine")).Count())
+    End Sub
+
+    <Fact>
     Public Sub PrintPreviewLaysThePlanOutOnPages()
         Ui.Run(
             Sub()
@@ -62,7 +83,10 @@ Public Class PlanOutputTests
                         Ui.Reply("No")
                     End Sub)
             End Sub)
-        Assert.Contains("Mine operator: Big Rock Aggregates", Printer.NextPdfText(pdfFolder, before))
+        Dim printed As String = Printer.NextPdfText(pdfFolder, before)
+        Assert.Contains("Mine operator: Big Rock Aggregates", printed)
+        ' The plan's last line, which says that no chemicals are listed, is printed as well.
+        Assert.Contains("No chemicals to list", printed)
     End Sub
 
     <Fact>
