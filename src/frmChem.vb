@@ -1085,7 +1085,6 @@ Public Class frmChem
             End If
         Catch exUnhandled As Exception
             MessageBox.Show(exUnhandled.ToString)
-            strReader.Close()
         End Try
     End Sub
 
@@ -1211,7 +1210,8 @@ Public Class frmChem
                 sr.Dispose()
                 MessageBox.Show("No chemicals found.", "Notice!")
             End If
-            ' Closing again is harmless; a plan whose chemicals part is missing is closed here.
+            ' Closing again is harmless; this closes a plan whose chemicals part is missing and a
+            ' file whose import ReadChems stopped on an error.
             sr.Close()
             DeselectAllRows()
             txtName.Focus()
