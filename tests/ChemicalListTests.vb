@@ -4,7 +4,7 @@ Imports Xunit
 Public Class ChemicalListTests
     ''' <summary>Runs the steps in the chemical list, opened from the MSHA plan editor, with the
     ''' chemicals stored first.</summary>
-    Private Shared Sub InList(ByVal steps As Action(Of hazplan.frmChem), ParamArray ByVal stored()() As String)
+    Friend Shared Sub InList(ByVal steps As Action(Of hazplan.frmChem), ParamArray ByVal stored()() As String)
         Ui.Run(
             Sub()
                 Ui.StoreChemicals(stored)

@@ -4,17 +4,7 @@ Imports Xunit
 Public Class EditorWindowTests
     <Fact>
     Public Sub ChemicalListButtonOpensTheChemicalList()
-        Ui.Run(
-            Sub()
-                Ui.StoreChemicals(Sample.Acetone)
-                Program.InEditor("MSHA",
-                    Sub(editor)
-                        Program.InChemicalList(editor,
-                            Sub(list)
-                                Assert.Equal("Acetone", list.HazPlanDataGridView.Rows(0).Cells(1).Value)
-                            End Sub)
-                    End Sub)
-            End Sub)
+        ChemicalListTests.InList(Sub(list) Assert.Equal("Acetone", list.HazPlanDataGridView.Rows(0).Cells(1).Value), Sample.Acetone)
     End Sub
 
     <Fact>
