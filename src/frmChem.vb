@@ -369,7 +369,7 @@ Public Class frmChem
         End Try
     End Sub
 
-    Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDelete.Click
+    Private Sub mnuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDelete.Click
         DeleteSequence()
     End Sub
 

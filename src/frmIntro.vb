@@ -36,7 +36,7 @@ Public Class frmIntro
         End Try
     End Sub
 
-    Private Sub btnContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMSHA.Click
+    Private Sub btnMSHA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMSHA.Click
         SetAgencyForm("MSHA")
     End Sub
     Private Sub btnOSHA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOSHA.Click
