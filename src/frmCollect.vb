@@ -1427,8 +1427,7 @@ Public Class frmCollect
                 End If
                 Dim strLastPart() As String = ParseChemLine(strLine)
 
-                Dim blnIsDup As Boolean = CType(False, Boolean)
-                blnIsDup = formChem.CheckDupFromFile(strLastPart)
+                Dim blnIsDup As Boolean = formChem.CheckDupFromFile(strLastPart)
                 If blnIsDup = False Then
                     Dim strAppFolder As String = Windows.Forms.Application.StartupPath & "\"
 
@@ -1482,7 +1481,7 @@ Public Class frmCollect
             Next
             strTemp(5) = strLine
             strTemp(5) = strTemp(5).TrimEnd()
-            Dim blnInList As Boolean = CType(False, Boolean)
+            Dim blnInList As Boolean = False
             For intTab = 0 To formChem.cboUnit.Items.Count - 1
 
                 If formChem.cboUnit.Items(intTab) = strTemp(5) Then
