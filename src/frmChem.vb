@@ -346,6 +346,9 @@ Public Class frmChem
             Next intCount
             Dim strName As String = Me.HazPlanDataGridView.Item(1, intCount).FormattedValue
             If MessageBox.Show("This chemical is going to be deleted: " & strName & "?", "Warning!", MessageBoxButtons.OKCancel) = DialogResult.OK Then
+                ' Leaves the current cell while its row still exists, so no current cell stays on
+                ' the deleted row.
+                Me.HazPlanDataGridView.CurrentCell = Nothing
                 For intCount = 0 To Me.HazPlanDataGridView.Rows.Count - 1
                     If Me.HazPlanDataGridView.Item(0, intCount).FormattedValue = intID Then
                         Me.HazPlanDataGridView.Rows(intCount).Selected = True

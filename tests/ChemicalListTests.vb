@@ -24,10 +24,12 @@ Public Class ChemicalListTests
         Ui.Press(list.txtName, Keys.End)
     End Sub
 
-    ''' <summary>Clicks a row of the grid, as the user selects a chemical.</summary>
+    ''' <summary>Clicks a row's Name cell, as the user selects a chemical.</summary>
     Private Shared Sub SelectRow(ByVal list As hazplan.frmChem, ByVal row As Integer)
-        list.HazPlanDataGridView.ClearSelection()
-        list.HazPlanDataGridView.Rows(row).Selected = True
+        Dim cell As Rectangle = list.HazPlanDataGridView.GetCellDisplayRectangle(1, row, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0)
+        Ui.Raise(list.HazPlanDataGridView, "OnMouseDown", click)
+        Ui.Raise(list.HazPlanDataGridView, "OnMouseUp", click)
         Ui.Raise(list.HazPlanDataGridView, "OnClick", EventArgs.Empty)
     End Sub
 
@@ -108,20 +110,22 @@ Public Class ChemicalListTests
     Public Sub DeleteRemovesTheSelectedChemicalOnceConfirmedAndClearEmptiesTheFields()
         InList(
             Sub(list)
-                SelectRow(list, 0)
+                SelectRow(list, 1)
                 Ui.Reply("Cancel")
                 list.btnDelete.PerformClick()
                 Assert.Equal(2, list.HazPlanDataGridView.Rows.Count)
-                SelectRow(list, 0)
+                SelectRow(list, 1)
                 Ui.Reply("OK")
-                list.btnDelete.PerformClick()
-                Assert.Equal({"Diesel fuel"}, GridNames(list))
+                list.mnuDelete.PerformClick()
+                Assert.Equal({"Acetone"}, GridNames(list))
+                ' The click after the last row is deleted loads the row that is last now.
                 SelectRow(list, 0)
+                Assert.Equal("Acetone", list.txtName.Text)
                 list.btnClear.PerformClick()
                 Assert.Equal("", list.txtName.Text)
             End Sub, Sample.Acetone, Sample.Diesel)
-        Assert.Equal("This chemical is going to be deleted: Acetone?", Ui.Messages.Last())
-        Assert.Equal({String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
+        Assert.Equal("This chemical is going to be deleted: Diesel fuel?", Ui.Messages.Last())
+        Assert.Equal({String.Join("|", Sample.Acetone)}, Ui.StoredChemicals())
     End Sub
 
     <Fact>
