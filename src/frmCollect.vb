@@ -1418,6 +1418,9 @@ Public Class frmCollect
         Dim strLine As String = ""
 
         Try
+            ' AddARecord writes to HazPlan.mdb directly, so the list's table is filled from it
+            ' first; CheckDupFromFile then compares with what the file holds.
+            formChem.HazPlanTableAdapter.Fill(formChem.HazPlanDataSet.HazPlan)
             While Not strLine Is Nothing
                 strLine = strReader.ReadLine
                 If strLine = "@End of chemicals" Then

@@ -70,9 +70,15 @@ Public Class EditorTests
                         editor.btnNext.PerformClick()
                         Assert.Equal("Big Rock Aggregates", editor.txtElement.Text)
                         Assert.Equal("NORBETOR HazComWriter -- /plan.dta", editor.Text)
-                        Ui.Reply("No")
+                        ' Opening the same plan again adds none of its chemicals a second time.
+                        Ui.Choose(editor.OpenFileDialog1, plan)
+                        Ui.Reply("OK")
+                        Ui.Reply("OK")
+                        editor.mnuGetExisting.PerformClick()
                     End Sub)
                 Assert.Equal("2 chemicals added to current list.", Ui.Messages.First())
+                Assert.Equal({"Duplicates of existing chemicals were found!  Duplicates will not be added to the list.",
+                              "0 chemicals added to current list."}, Ui.Messages.Skip(1).Take(2))
             End Sub)
         Assert.Equal({String.Join("|", Sample.Acetone), String.Join("|", Sample.Diesel)}, Ui.StoredChemicals())
     End Sub
